@@ -1,0 +1,7 @@
+''' <summary>
+''' Members take 0 and 1 by declaration order.
+''' </summary>
+Public Enum Headers
+    Token
+    VersionWebMovilAdmin
+End Enum

@@ -1,0 +1,5 @@
+Public Enum TodosSiNo
+    TODOS
+    SI
+    NO
+End Enum

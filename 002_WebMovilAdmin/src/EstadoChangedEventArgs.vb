@@ -1,0 +1,6 @@
+''' <summary>
+''' This carries the state that was just assigned. It does not derive from EventArgs.
+''' </summary>
+Public Class EstadoChangedEventArgs
+    Public Property Estado As EstadoFormulario
+End Class
