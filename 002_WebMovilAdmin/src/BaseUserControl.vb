@@ -8,6 +8,7 @@ Public Class BaseUserControl
     Public Event RefrescarCurrentSelected(sender As Object, e As EventArgs)
 
     Protected Property EmpresaSeleccionada As Empresa
+    Private _Estado As EstadoFormulario
     ''' <summary>
     ''' Every assignment raises AfterEstadoChanged, even when the value does not change. The field
     ''' is set first, so handlers read the new state.

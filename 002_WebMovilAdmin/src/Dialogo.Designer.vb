@@ -41,7 +41,6 @@ Partial Class Dialogo
         'btnAceptar
         '
         Me.btnAceptar.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.btnAceptar.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.btnAceptar.Location = New System.Drawing.Point(389, 305)
         Me.btnAceptar.Name = "btnAceptar"
         Me.btnAceptar.Size = New System.Drawing.Size(75, 23)

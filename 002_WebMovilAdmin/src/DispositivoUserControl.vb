@@ -34,7 +34,7 @@ Public Class DispositivoUserControl
 
     Protected Overrides Sub HabilitaControlesSegunEstado()
         ' The identifier can be typed only when inserting and stays as loaded otherwise.
-        txtIdDispositivo.ReadOnly = (Estado <> EstadoFormulario.Insertar)
+        txtIdDispositivo.ReadOnly = (Estado <> EstadoFormulario.Agregar)
         txtUsuario.ReadOnly = Estado = EstadoFormulario.Consultar
         ' Route changes are saved at once through Reglas.Rutas, outside Aceptar, so the route
         ' panel is only usable while viewing a stored device.

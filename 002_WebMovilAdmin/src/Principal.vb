@@ -23,12 +23,13 @@ Public Class Principal
     Protected Overrides Sub OnShown(e As EventArgs)
 
         Try
-            ' Configuration is set up before the tab switch and token check. On failure
-            ' Application.Exit returns, so the steps below still run.
+            ' Configuration is set up before the tab switch and token check. On failure the
+            ' program closes and the steps below do not run on the closed form.
             Configuracion.Inicializar()
         Catch ex As Exception
             ShowError(ex)
             Application.Exit()
+            Return
         End Try
 
         MyBase.OnShown(e)

@@ -82,7 +82,7 @@ Namespace Controles
     Protected Overridable Sub HabilitarToolbar(formularioActualizacion As BaseUserControl)
 
       If formularioActualizacion IsNot Nothing Then
-        formularioActualizacion.HabilitarToolbar(Reglas.TokenManager.GetInstancia().IsInRole(Roles.Administrador))
+        formularioActualizacion.HabilitarToolbar(Reglas.TokenManager.GetInstancia().IsInRole(Roles.Admin))
       End If
     End Sub
     Protected Overrides Sub OnSelectionChanged(e As EventArgs)

@@ -6,5 +6,9 @@ Namespace Controles
   ''' </summary>
   Public Class EmpresasComboBox
     Inherits CommonComboBox(Of Empresa)
+
+    Public Sub New()
+      Me.DisplayMember = "NombreEmpresa"
+    End Sub
   End Class
 End Namespace

@@ -75,7 +75,7 @@ Friend Class TokenManager
         Dim js As JavaScriptSerializer = New JavaScriptSerializer()
         ' The whole Token object goes in the header as JSON.
         Dim Value As String = js.Serialize(Token)
-        headers.Add(Entidades.Headers.WebMovilAuthToken.ToString(), Value)
+        headers.Add(Entidades.Headers.Token.ToString(), Value)
 
     End Sub
 End Class

@@ -26,7 +26,7 @@ Namespace Datos.Dummy
     Public Function GetEmpresas() As IEnumerable(Of Empresa) Implements IEmpresas.GetEmpresas
 
       ' Administrators get the shared list itself, which holds all four companies.
-      If TokenManager.GetInstancia.IsInRole(Roles.Administrador) Then
+      If TokenManager.GetInstancia.IsInRole(Roles.Admin) Then
         Return empresas
       Else
         ' Other roles see only company 204, as a new array. The id is fixed here and is not taken

@@ -25,8 +25,8 @@ Namespace Datos.Dummy
                         If(IsNumeric(usuario), Integer.Parse(usuario), 0),
                         Now.AddSeconds(10),
                         If(usuario.Equals("ADMIN"),
-                           {Roles.Administrador, Roles.EmpresaReadOnly},
-                          {Roles.EmpresaReadOnly}
+                           {Roles.Admin, Roles.Usuario},
+                          {Roles.Usuario}
                         )
                       )
 

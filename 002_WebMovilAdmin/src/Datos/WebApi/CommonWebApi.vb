@@ -85,9 +85,9 @@ Namespace Datos.WebApi
             Using writeStream = request.GetRequestStream()
                 writeStream.Write(formData, 0, formData.Length)
             End Using
-            ' The reply is read inside the completion callback and handed to callback as one
-            ' string.
-            request.BeginGetResponse(Function(x)
+            ' The reply is read once the request completes and handed to callback as one
+            ' string. The call waits for it, so an error reply reaches the caller.
+            Dim leerRespuesta As Func(Of IAsyncResult, Integer) = Function(x)
                                          Try
                                              Using response As HttpWebResponse = request.EndGetResponse(x)
                                                  If callback IsNot Nothing Then
@@ -135,7 +135,8 @@ Namespace Datos.WebApi
                                              End If
                                              Throw
                                          End Try
-                                     End Function, Nothing)
+                                     End Function
+            leerRespuesta(request.BeginGetResponse(Nothing, Nothing))
         End Sub
     End Class
 

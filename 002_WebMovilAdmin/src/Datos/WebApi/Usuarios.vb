@@ -29,8 +29,8 @@ Namespace Datos.WebApi
             ' ContentLength is the UTF-8 byte count, not the character count. An "ñ" in the
             ' password counts as two bytes.
             request.ContentLength = requestingData.Length
-            ' This client's assembly version goes as a header named by Headers.SistemaVersion.
-            request.Headers.Add(Headers.SistemaVersion.ToString, My.Application.Info.Version.ToString)
+            ' This client's assembly version goes as a header named by Headers.VersionWebMovilAdmin.
+            request.Headers.Add(Headers.VersionWebMovilAdmin.ToString, My.Application.Info.Version.ToString)
 
             ' The body must be fully written and closed before GetResponse. This part is outside
             ' the Try, so connection failures here surface as an unmapped WebException.

@@ -27,7 +27,7 @@ Namespace Datos.WebApi
             WebMovilAdmin.Reglas.TokenManager.GetInstancia().AddTokenHeader(client.Headers)
             ' This is the same version header the login request sends, taken from
             ' My.Application.Info.Version.
-            client.Headers.Add(Headers.SistemaVersion.ToString, My.Application.Info.Version.ToString)
+            client.Headers.Add(Headers.VersionWebMovilAdmin.ToString, My.Application.Info.Version.ToString)
 
             Try
                 Using stream As Stream = client.OpenRead(uri)

@@ -1,0 +1,5 @@
+Namespace Controles
+  Public Class CheckBox
+    Inherits System.Windows.Forms.CheckBox
+  End Class
+End Namespace
