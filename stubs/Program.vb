@@ -189,9 +189,7 @@ Public Class ApiAdmin
 
 #Region "Sesión"
     Private Function Login(credenciales As LoginRequest, solicitud As Solicitud) As Token
-        If String.IsNullOrEmpty(solicitud.Version) Then
-            Throw New Rechazo(ErrorResponseList.VersionClienteNoSuministrada, "No se ha suministrado la versión de WebMovilAdmin.")
-        End If
+        ExigirVersion(solicitud.Version)
         solicitud.Solicitante = credenciales.Username
         Dim usuario = datos.Usuarios.FirstOrDefault(Function(x) x.Username = credenciales.Username AndAlso x.Password = credenciales.Password)
         If usuario Is Nothing Then Throw New Rechazo(HttpStatusCode.Unauthorized)
@@ -247,10 +245,14 @@ Public Class ApiAdmin
     End Function
 #End Region
 
-    Private Function Version(versionCliente As String) As WebMovilAdmin.Entidades.Version
+    Private Shared Sub ExigirVersion(versionCliente As String)
         If String.IsNullOrEmpty(versionCliente) Then
             Throw New Rechazo(ErrorResponseList.VersionClienteNoSuministrada, "No se ha suministrado la versión de WebMovilAdmin.")
         End If
+    End Sub
+
+    Private Function Version(versionCliente As String) As WebMovilAdmin.Entidades.Version
+        ExigirVersion(versionCliente)
         Dim comparacion = VersionHelper.VersionStringLong(versionCliente).CompareTo(VersionHelper.VersionStringLong(datos.VersionApi))
         Return New WebMovilAdmin.Entidades.Version With {.VersionApi = datos.VersionApi,
                                                          .VersionWebMovilAdmin = versionCliente,
@@ -263,16 +265,15 @@ Public Class ApiAdmin
     Private Function GuardarEmpresa(metodo As String, empresa As Empresa, sesion As Sesion, solicitud As Solicitud) As Object
         solicitud.IdEmpresa = empresa.IdEmpresa
         If Not sesion.Usuario.Roles.Contains(Roles.Admin) Then Throw New Rechazo(HttpStatusCode.Forbidden)
-        Dim existente = datos.Empresas.FirstOrDefault(Function(x) x.IdEmpresa = empresa.IdEmpresa)
         If metodo = "POST" Then
-            If existente IsNot Nothing Then
+            If datos.Empresas.Any(Function(x) x.IdEmpresa = empresa.IdEmpresa) Then
                 Throw New Rechazo(ErrorResponseList.EmpresaInvalida, String.Format("La empresa {0} ya existe.", empresa.IdEmpresa))
             End If
             datos.Empresas.Add(empresa)
             Return Hecho()
         End If
 
-        existente = EmpresaVisible(sesion, empresa.IdEmpresa)
+        Dim existente = EmpresaVisible(sesion, empresa.IdEmpresa)
         If metodo = "PUT" Then
             datos.Empresas(datos.Empresas.IndexOf(existente)) = empresa
         Else
