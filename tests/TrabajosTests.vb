@@ -47,36 +47,60 @@ Public Class TrabajosTests
     <Fact>
     Sub Principal_LlenaEmpresasYSelector_YMuestraLosDispositivosDeLaSeleccionada()
         Ambiente.Ingresar("admin")
-        Using p As New Principal()
-            ' The form is not shown (that would run the licence check); its load step runs alone.
-            GetType(Form).GetMethod("OnLoad", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(p, {EventArgs.Empty})
-            p.tsbRefrescar.PerformClick()
-            Assert.True(Esperar(Function() p.cmbEmpresas.Items.Count >= 2 AndAlso p.dgvEmpresas.Rows.Count >= 2))
-            Assert.Equal("Distribuidora Norte", p.cmbEmpresas.GetSeleccionado().NombreEmpresa)
-            Assert.True(Esperar(Function() p.dgvDispositivos.Rows.Count = 1))
-            Assert.Equal("3", p.lblCantidadDispositivosEmpresaSeleccionada.Text)
-            Assert.Equal("N-001", p.dgvDispositivos.Rows(0).Cells("dispositivosIdDispositivo").Value)
+        EnVentana(
+            Sub(mensajes)
+                Using p = Ambiente.Principal()
+                    p.tsbRefrescar.PerformClick()
+                    Assert.True(Esperar(Function() p.cmbEmpresas.Items.Count >= 2 AndAlso p.dgvEmpresas.Rows.Count >= 2))
+                    Assert.Equal("Distribuidora Norte", p.cmbEmpresas.GetSeleccionado().NombreEmpresa)
+                    Assert.True(Esperar(Function() p.dgvDispositivos.Rows.Count = 1))
+                    Assert.Equal("3", p.lblCantidadDispositivosEmpresaSeleccionada.Text)
+                    Assert.Equal("N-001", p.dgvDispositivos.Rows(0).Cells("dispositivosIdDispositivo").Value)
 
-            p.cmbEmpresas.SelectedIndex = 1
-            Assert.True(Esperar(Function() p.dgvDispositivos.Rows.Count = 1 AndAlso "S-001".Equals(p.dgvDispositivos.Rows(0).Cells("dispositivosIdDispositivo").Value)))
-            Assert.Equal("1", p.lblCantidadDispositivosEmpresaSeleccionada.Text)
-        End Using
+                    p.cmbEmpresas.SelectedIndex = 1
+                    Assert.True(Esperar(Function() p.dgvDispositivos.Rows.Count = 1 AndAlso "S-001".Equals(p.dgvDispositivos.Rows(0).Cells("dispositivosIdDispositivo").Value)))
+                    Assert.Equal("1", p.lblCantidadDispositivosEmpresaSeleccionada.Text)
+                End Using
+            End Sub)
     End Sub
 
     <Fact>
-    Sub Empresas_AltaModificacionBaja()
+    Sub Empresas_AltaModificacionBajaDesdeElPanel()
         Ambiente.Ingresar("admin")
-        Dim reglas As New Reglas.Empresas()
-        reglas.InsertarEmpresa(New Empresa With {.IdEmpresa = 50, .NombreEmpresa = "Nueva", .CantidadDispositivos = 2})
-        Assert.Equal("Nueva", reglas.GetEmpresas().Single(Function(e) e.IdEmpresa = 50).NombreEmpresa)
+        EnVentana(
+            Sub(mensajes)
+                Using p = Ambiente.Principal()
+                    Dim panel = p.pnlEmpresa
+                    p.tsbRefrescar.PerformClick()
+                    Assert.True(Esperar(Function() p.dgvEmpresas.Rows.Count >= 2 AndAlso panel.Enabled))
 
-        reglas.ModificarEmpresa(New Empresa With {.IdEmpresa = 50, .NombreEmpresa = "Renombrada", .CantidadDispositivos = 4, .HabilitadaParaGestion = True})
-        Dim modificada = reglas.GetEmpresas().Single(Function(e) e.IdEmpresa = 50)
-        Assert.Equal("Renombrada", modificada.NombreEmpresa)
-        Assert.Equal(4, modificada.CantidadDispositivos)
+                    ' A code that exists is refused, and the panel stays in edit mode.
+                    panel.tsbAgregar.PerformClick()
+                    panel.txtIdEmpresa.Value = 1
+                    panel.txtNombreEmpresa.Text = "Transportes Este"
+                    panel.tsbAceptar.PerformClick()
+                    Assert.Equal({"1001 - La empresa 1 ya existe."}, mensajes)
+                    Assert.False(p.dgvEmpresas.Enabled)
 
-        reglas.EliminarEmpresa(modificada)
-        Assert.DoesNotContain(reglas.GetEmpresas(), Function(e) e.IdEmpresa = 50)
+                    panel.txtIdEmpresa.Value = 3
+                    panel.tsbAceptar.PerformClick()
+                    Assert.True(Esperar(Function() Fila(Of Empresa)(p.dgvEmpresas, Function(e) e.IdEmpresa = 3 AndAlso e.NombreEmpresa = "Transportes Este") IsNot Nothing))
+
+                    p.dgvEmpresas.CurrentCell = Fila(Of Empresa)(p.dgvEmpresas, Function(e) e.IdEmpresa = 3).Cells(0)
+                    panel.tsbModificar.PerformClick()
+                    panel.txtNombreEmpresa.Text = "Transportes del Este"
+                    panel.tsbAceptar.PerformClick()
+                    Assert.True(Esperar(Function() Fila(Of Empresa)(p.dgvEmpresas, Function(e) e.NombreEmpresa = "Transportes del Este") IsNot Nothing))
+
+                    ' The grid and the company selector share the list, so the row selects the company
+                    ' there too; its devices and requests load before it is deleted.
+                    p.dgvEmpresas.CurrentCell = Fila(Of Empresa)(p.dgvEmpresas, Function(e) e.IdEmpresa = 3).Cells(0)
+                    Assert.True(Esperar(Function() p.dgvDispositivos.Enabled AndAlso p.dgvSolicitudes.Enabled))
+                    panel.tsbEliminar.PerformClick()
+                    Assert.True(Esperar(Function() p.dgvEmpresas.Enabled AndAlso Fila(Of Empresa)(p.dgvEmpresas, Function(e) e.IdEmpresa = 3) Is Nothing))
+                    Assert.Equal({"1001 - La empresa 1 ya existe.", "¿Desea eliminar el registro seleccionado?"}, mensajes)
+                End Using
+            End Sub)
     End Sub
 
     <Fact>
@@ -97,31 +121,66 @@ Public Class TrabajosTests
     End Sub
 
     <Fact>
-    Sub Dispositivos_AltaModificacionBaja()
+    Sub Dispositivos_AltaModificacionBajaDesdeElPanel()
         Ambiente.Ingresar("admin")
-        Dim reglas As New Reglas.Dispositivos()
-        reglas.InsertarDispositivo(New Dispositivo With {.IdEmpresa = 1, .IdDispositivo = "N-900", .Usuario = "Ana"})
-        reglas.ModificarDispositivo(New Dispositivo With {.IdEmpresa = 1, .IdDispositivo = "N-900", .Usuario = "Ana María"})
-        Assert.Equal("Ana María", reglas.GetDispositivos(1).Single(Function(d) d.IdDispositivo = "N-900").Usuario)
+        EnVentana(
+            Sub(mensajes)
+                Using p = Ambiente.Principal()
+                    Dim panel = p.pnlDispositivo
+                    p.tsbRefrescar.PerformClick()
+                    Assert.True(Esperar(Function() p.dgvDispositivos.Rows.Count = 1 AndAlso panel.Enabled))
 
-        reglas.EliminarDispositivo(New Dispositivo With {.IdEmpresa = 1, .IdDispositivo = "N-900"})
-        Assert.DoesNotContain(reglas.GetDispositivos(1), Function(d) d.IdDispositivo = "N-900")
+                    panel.tsbAgregar.PerformClick()
+                    panel.txtIdDispositivo.Text = "N-900"
+                    panel.txtUsuario.Text = "Ana"
+                    panel.tsbAceptar.PerformClick()
+                    Assert.True(Esperar(Function() Fila(Of Dispositivo)(p.dgvDispositivos, Function(d) d.IdDispositivo = "N-900" AndAlso d.IdEmpresa = 1) IsNot Nothing))
+
+                    p.dgvDispositivos.CurrentCell = Fila(Of Dispositivo)(p.dgvDispositivos, Function(d) d.IdDispositivo = "N-900").Cells(0)
+                    panel.tsbModificar.PerformClick()
+                    panel.txtUsuario.Text = "Ana María"
+                    panel.tsbAceptar.PerformClick()
+                    Assert.True(Esperar(Function() Fila(Of Dispositivo)(p.dgvDispositivos, Function(d) d.Usuario = "Ana María") IsNot Nothing))
+
+                    p.dgvDispositivos.CurrentCell = Fila(Of Dispositivo)(p.dgvDispositivos, Function(d) d.IdDispositivo = "N-900").Cells(0)
+                    panel.tsbEliminar.PerformClick()
+                    Assert.True(Esperar(Function() p.dgvDispositivos.Enabled AndAlso p.dgvDispositivos.Rows.Count = 1))
+                    Assert.Equal({"¿Desea eliminar el registro seleccionado?"}, mensajes)
+                End Using
+            End Sub)
     End Sub
 
     <Fact>
-    Sub Rutas_VinculaYDesvinculaRutasDeUnDispositivo()
+    Sub Rutas_VinculaDesdeElDialogoYDesvinculaDesdeElPanel()
         Ambiente.Ingresar("admin")
-        Dim rutas As New Reglas.Rutas()
-        Dim costa = rutas.GetRutas(0).Single(Function(r) r.IdRuta = 11)
-        Dim dispositivo = New Reglas.Dispositivos().GetDispositivos(1).Single(Function(d) d.IdDispositivo = "N-001")
+        ' The route dialog: Aceptar with no route chosen is refused and the dialog stays open;
+        ' then Costa is chosen.
+        Dim elegir = Sub(dialogo As Form)
+                         Dim rutas = CType(CType(dialogo, Dialogo).pnlContent.Controls(0), SeleccionarRutaUserControl).dgvRutas
+                         rutas.ClearSelection()
+                         CType(dialogo, Dialogo).btnAceptar.PerformClick()
+                         Fila(Of Ruta)(rutas, Function(r) r.IdRuta = 11).Selected = True
+                         CType(dialogo, Dialogo).btnAceptar.PerformClick()
+                     End Sub
+        EnVentana(
+            Sub(mensajes)
+                Using p = Ambiente.Principal()
+                    Dim panel = p.pnlDispositivo
+                    Dim rutasDe = Function() CType(Fila(Of Dispositivo)(p.dgvDispositivos, Function(d) d.IdDispositivo = "N-001").DataBoundItem, Dispositivo).Rutas.Select(Function(r) r.IdRuta)
+                    p.tsbRefrescar.PerformClick()
+                    Assert.True(Esperar(Function() p.dgvDispositivos.Rows.Count = 1 AndAlso panel.Enabled))
 
-        rutas.InsertarDispositivoRutas(dispositivo, {costa})
-        dispositivo = New Reglas.Dispositivos().GetDispositivos(1).Single(Function(d) d.IdDispositivo = "N-001")
-        Assert.Equal({10, 11}, dispositivo.Rutas.Select(Function(r) r.IdRuta).OrderBy(Function(id) id))
+                    panel.tsbDispositivosAgregarRuta.PerformClick()
+                    Assert.Equal({"Debe seleccionar una Ruta"}, mensajes)
+                    Assert.True(Esperar(Function() panel.Enabled AndAlso rutasDe().Count() = 2))
+                    Assert.Equal({10, 11}, rutasDe().OrderBy(Function(id) id))
 
-        rutas.EliminarDispositivoRutas(dispositivo, dispositivo.Rutas.Single(Function(r) r.IdRuta = 11))
-        dispositivo = New Reglas.Dispositivos().GetDispositivos(1).Single(Function(d) d.IdDispositivo = "N-001")
-        Assert.Equal({10}, dispositivo.Rutas.Select(Function(r) r.IdRuta))
+                    panel.dgvRutas.CurrentCell = Fila(Of DispositivoRuta)(panel.dgvRutas, Function(r) r.IdRuta = 11).Cells(0)
+                    panel.tsbDispositivoEliminarRuta.PerformClick()
+                    Assert.True(Esperar(Function() panel.Enabled AndAlso rutasDe().Count() = 1))
+                    Assert.Equal({10}, rutasDe())
+                End Using
+            End Sub, elegir)
     End Sub
 
     <Fact>
@@ -144,19 +203,35 @@ Public Class TrabajosTests
     End Sub
 
     <Fact>
-    Sub CerrarSesion_OTokenVencido_PidenIngresarDeNuevo()
+    Sub CerrarSesionOF5ConTokenVencido_PidenIngresarDeNuevo()
         Ambiente.Ingresar("admin")
         Dim manager = TokenManager.GetInstancia()
-        Assert.True(manager.IsInRole(Roles.Admin))
+        Dim ingresos = 0
+        Dim ingresar = Sub(login As Form)
+                           ingresos += 1
+                           CType(login, Login).txtUsuario.Text = "admin"
+                           CType(login, Login).txtClave.Text = "admin"
+                           CType(login, Login).btnAceptar.PerformClick()
+                       End Sub
+        EnVentana(
+            Sub(mensajes)
+                Using p = Ambiente.Principal()
+                    p.tsbCerrarSesion.PerformClick()
+                    Assert.Equal(1, ingresos)
+                    Assert.True(Esperar(Function() p.dgvEmpresas.Rows.Count >= 2))
+
+                    Ambiente.PonerToken(New Token(Guid.NewGuid().ToString(), 0, Now.AddMinutes(-1), {Roles.Admin}))
+                    Assert.False(manager.IsInRole(Roles.Admin))
+                    Assert.True(p.PreProcessMessage(Message.Create(p.Handle, &H100, New IntPtr(Keys.F5), IntPtr.Zero)))
+                    Assert.Equal(2, ingresos)
+                    Assert.True(manager.IsInRole(Roles.Admin))
+                    Assert.Empty(mensajes)
+                End Using
+            End Sub, ingresar)
 
         manager.Logout()
-        Assert.False(manager.IsInRole(Roles.Admin))
         Dim ex = Assert.Throws(Of AuthenticationException)(Function() New Reglas.Empresas().GetEmpresas())
         Assert.Equal("Token Vencido", ex.Message)
-
-        Ambiente.PonerToken(New Token(Guid.NewGuid().ToString(), 0, Now.AddMinutes(-1), {Roles.Admin}))
-        Assert.False(manager.IsInRole(Roles.Admin))
-        Assert.Throws(Of AuthenticationException)(Function() New Reglas.Dispositivos().GetDispositivos(1))
     End Sub
 
     <Fact>

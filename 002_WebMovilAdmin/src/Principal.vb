@@ -53,6 +53,20 @@ Public Class Principal
 
     End Sub
 
+    ''' <summary>
+    ''' F5 is handed to Refrescar, as its label says.
+    ''' </summary>
+    Protected Overrides Function ProcessCmdKey(ByRef msg As Message, keyData As Keys) As Boolean
+
+        If (keyData = Keys.F5) Then
+            tsbRefrescar.PerformClick()
+            Return True
+        End If
+
+        Return MyBase.ProcessCmdKey(msg, keyData)
+
+    End Function
+
     Private Sub tsbRefrescar_Click(sender As Object, e As EventArgs) Handles tsbRefrescar.Click
 
         Try

@@ -85,11 +85,11 @@ Namespace Datos.WebApi
             Using writeStream = request.GetRequestStream()
                 writeStream.Write(formData, 0, formData.Length)
             End Using
-            ' The reply is read once the request completes and handed to callback as one
-            ' string. The call waits for it, so an error reply reaches the caller.
-            Dim leerRespuesta As Func(Of IAsyncResult, Integer) = Function(x)
+            ' The reply is read synchronously, as the login does, and handed to callback as one
+            ' string, so an error reply reaches the caller on its own thread.
+            Dim leerRespuesta As Func(Of Integer) = Function()
                                          Try
-                                             Using response As HttpWebResponse = request.EndGetResponse(x)
+                                             Using response As HttpWebResponse = request.GetResponse()
                                                  If callback IsNot Nothing Then
                                                      Using readStream = response.GetResponseStream()
                                                          Using reader = New StreamReader(readStream, encoding)
@@ -136,7 +136,7 @@ Namespace Datos.WebApi
                                              Throw
                                          End Try
                                      End Function
-            leerRespuesta(request.BeginGetResponse(Nothing, Nothing))
+            leerRespuesta()
         End Sub
     End Class
 
