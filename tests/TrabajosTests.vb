@@ -99,6 +99,12 @@ Public Class TrabajosTests
                     panel.tsbEliminar.PerformClick()
                     Assert.True(Esperar(Function() p.dgvEmpresas.Enabled AndAlso Fila(Of Empresa)(p.dgvEmpresas, Function(e) e.IdEmpresa = 3) Is Nothing))
                     Assert.Equal({"1001 - La empresa 1 ya existe.", "¿Desea eliminar el registro seleccionado?"}, mensajes)
+
+                    ' With no company selector linked, the selected row still reaches the panel.
+                    p.dgvEmpresas.EmpresaComboBox = Nothing
+                    p.dgvEmpresas.CurrentCell = Fila(Of Empresa)(p.dgvEmpresas, Function(e) e.IdEmpresa = 1).Cells(0)
+                    Assert.Equal("Distribuidora Norte", panel.txtNombreEmpresa.Text)
+                    Assert.Equal(2, mensajes.Count)
                 End Using
             End Sub)
     End Sub
@@ -215,10 +221,14 @@ Public Class TrabajosTests
                        End Sub
         EnVentana(
             Sub(mensajes)
+                ' A closed window no longer loads its companies on a login.
+                Dim cerrada = Ambiente.Principal()
+                cerrada.Dispose()
                 Using p = Ambiente.Principal()
                     p.tsbCerrarSesion.PerformClick()
                     Assert.Equal(1, ingresos)
                     Assert.True(Esperar(Function() p.dgvEmpresas.Rows.Count >= 2))
+                    Assert.Null(cerrada.dgvEmpresas.DataSource)
 
                     Ambiente.PonerToken(New Token(Guid.NewGuid().ToString(), 0, Now.AddMinutes(-1), {Roles.Admin}))
                     Assert.False(manager.IsInRole(Roles.Admin))

@@ -72,7 +72,7 @@ Namespace Controles
         If Me.FormularioActualizacion IsNot Nothing Then
           Dim registroSel As IEntidad = Me.FilaSeleccionada(Of IEntidad)
           Me.FormularioActualizacion.SetEntidad _
-            (registroSel, Me.EmpresaComboBox.GetSeleccionado())
+            (registroSel, If(Me.EmpresaComboBox IsNot Nothing, Me.EmpresaComboBox.GetSeleccionado(), Nothing))
           Me.HabilitarToolbar(Me.FormularioActualizacion)
         End If
       Catch ex As Exception

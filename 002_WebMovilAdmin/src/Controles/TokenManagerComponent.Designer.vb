@@ -27,6 +27,7 @@ Partial Class TokenManagerComponent
     Try
       If disposing AndAlso components IsNot Nothing Then
         components.Dispose()
+        RemoveHandler WebMovilAdmin.Reglas.TokenManager.GetInstancia().LoginConfirmed, AddressOf reglas_LoginConfirmed
       End If
     Finally
       MyBase.Dispose(disposing)

@@ -17,7 +17,7 @@ Namespace Datos.Dummy
 
         Dim token As Guid
         token = Nothing
-        token = token
+        token = Guid.NewGuid()
 
         ' "204" gives company id 204 and ADMIN gives 0. The token expires 10 seconds after it is
         ' issued.

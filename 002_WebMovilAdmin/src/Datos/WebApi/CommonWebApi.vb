@@ -104,34 +104,35 @@ Namespace Datos.WebApi
                                              Return 0
                                          Catch webex As WebException
                                              If webex.Response IsNot Nothing AndAlso TypeOf webex.Response Is HttpWebResponse Then
-                                                 Dim response As HttpWebResponse = DirectCast(webex.Response, HttpWebResponse)
-                                                 If response.StatusCode = HttpStatusCode.NotFound Then
-                                                     Throw New Exception("No se han encontrado pedidos en la Web.", webex)
-                                                 End If
-                                                 ' Unlike the GET clients, a 401 is not mapped here,
-                                                 ' so an expired token arrives as a plain
-                                                 ' WebException.
-                                                 If response.StatusCode = HttpStatusCode.BadRequest Then
-                                                     Using stream As Stream = response.GetResponseStream()
-                                                         Using reader As New StreamReader(stream, encoding)
-                                                             Dim str = reader.ReadToEnd()
-                                                             Dim exResult As Exception = Nothing
+                                                 Using response As HttpWebResponse = DirectCast(webex.Response, HttpWebResponse)
+                                                     If response.StatusCode = HttpStatusCode.NotFound Then
+                                                         Throw New Exception("No se han encontrado pedidos en la Web.", webex)
+                                                     End If
+                                                     ' Unlike the GET clients, a 401 is not mapped here,
+                                                     ' so an expired token arrives as a plain
+                                                     ' WebException.
+                                                     If response.StatusCode = HttpStatusCode.BadRequest Then
+                                                         Using stream As Stream = response.GetResponseStream()
+                                                             Using reader As New StreamReader(stream, encoding)
+                                                                 Dim str = reader.ReadToEnd()
+                                                                 Dim exResult As Exception = Nothing
 
-                                                             ' As in the GET clients, an unparseable 400 body
-                                                             ' leaves exResult Nothing and the WebException is
-                                                             ' rethrown.
-                                                             Try
-                                                                 Dim serializer = New JavaScriptSerializer()
-                                                                 exResult = New ErrorResponseException(serializer.Deserialize(Of Entidades.Respuestas.ErrorResponse)(str), webex)
-                                                             Catch
-                                                             End Try
+                                                                 ' As in the GET clients, an unparseable 400 body
+                                                                 ' leaves exResult Nothing and the WebException is
+                                                                 ' rethrown.
+                                                                 Try
+                                                                     Dim serializer = New JavaScriptSerializer()
+                                                                     exResult = New ErrorResponseException(serializer.Deserialize(Of Entidades.Respuestas.ErrorResponse)(str), webex)
+                                                                 Catch
+                                                                 End Try
 
-                                                             If exResult IsNot Nothing Then
-                                                                 Throw exResult
-                                                             End If
+                                                                 If exResult IsNot Nothing Then
+                                                                     Throw exResult
+                                                                 End If
+                                                             End Using
                                                          End Using
-                                                     End Using
-                                                 End If
+                                                     End If
+                                                 End Using
                                              End If
                                              Throw
                                          End Try

@@ -58,33 +58,34 @@ Namespace Datos.WebApi
                 ' Failures with no response, such as timeouts or name resolution errors, skip this
                 ' mapping and reach the rethrow.
                 If ex.Response IsNot Nothing AndAlso TypeOf ex.Response Is HttpWebResponse Then
-                    Dim response As HttpWebResponse = DirectCast(ex.Response, HttpWebResponse)
-                    If response.StatusCode = HttpStatusCode.NotFound Then
-                        Throw New Exception("No se han encontrado registros.", ex)
-                    End If
-                    ' Here a 401 is reported as an expired token, not as a bad login.
-                    If response.StatusCode = HttpStatusCode.Unauthorized Then
-                        Throw New AuthenticationException("Token Vencido")
-                    End If
-                    If response.StatusCode = HttpStatusCode.BadRequest Then
-                        Using reader As New StreamReader(response.GetResponseStream())
-                            Dim str = reader.ReadToEnd()
-                            Dim exResult As ErrorResponseException = Nothing
+                    Using response As HttpWebResponse = DirectCast(ex.Response, HttpWebResponse)
+                        If response.StatusCode = HttpStatusCode.NotFound Then
+                            Throw New Exception("No se han encontrado registros.", ex)
+                        End If
+                        ' Here a 401 is reported as an expired token, not as a bad login.
+                        If response.StatusCode = HttpStatusCode.Unauthorized Then
+                            Throw New AuthenticationException("Token Vencido")
+                        End If
+                        If response.StatusCode = HttpStatusCode.BadRequest Then
+                            Using reader As New StreamReader(response.GetResponseStream())
+                                Dim str = reader.ReadToEnd()
+                                Dim exResult As ErrorResponseException = Nothing
 
-                            ' A body that is not ErrorResponse JSON is ignored here. exResult then
-                            ' stays Nothing and the original WebException is rethrown below.
-                            Try
-                                Dim serializer As JavaScriptSerializer = New JavaScriptSerializer()
-                                Dim errorResponse As ErrorResponse = serializer.Deserialize(Of ErrorResponse)(str)
-                                exResult = New ErrorResponseException(errorResponse, ex)
-                            Catch
-                            End Try
+                                ' A body that is not ErrorResponse JSON is ignored here. exResult then
+                                ' stays Nothing and the original WebException is rethrown below.
+                                Try
+                                    Dim serializer As JavaScriptSerializer = New JavaScriptSerializer()
+                                    Dim errorResponse As ErrorResponse = serializer.Deserialize(Of ErrorResponse)(str)
+                                    exResult = New ErrorResponseException(errorResponse, ex)
+                                Catch
+                                End Try
 
-                            If exResult IsNot Nothing Then
-                                Throw exResult
-                            End If
-                        End Using
-                    End If
+                                If exResult IsNot Nothing Then
+                                    Throw exResult
+                                End If
+                            End Using
+                        End If
+                    End Using
                 End If
                 ' A bare Throw keeps the original WebException and its stack trace.
                 Throw

@@ -56,15 +56,16 @@ Namespace Datos.WebApi
                 ' Unlike the device list, a 400 here gets no body parsing and falls through to the
                 ' rethrow.
                 If ex.Response IsNot Nothing AndAlso TypeOf ex.Response Is HttpWebResponse Then
-                    Dim response As HttpWebResponse = DirectCast(ex.Response, HttpWebResponse)
-                    If response.StatusCode = HttpStatusCode.NotFound Then
-                        ' A 404 means no rows. It reaches callers as an exception, not as an empty
-                        ' list.
-                        Throw New Exception("No se han encontrado registros.", ex)
-                    End If
-                    If response.StatusCode = HttpStatusCode.Unauthorized Then
-                        Throw New AuthenticationException("Token Vencido")
-                    End If
+                    Using response As HttpWebResponse = DirectCast(ex.Response, HttpWebResponse)
+                        If response.StatusCode = HttpStatusCode.NotFound Then
+                            ' A 404 means no rows. It reaches callers as an exception, not as an empty
+                            ' list.
+                            Throw New Exception("No se han encontrado registros.", ex)
+                        End If
+                        If response.StatusCode = HttpStatusCode.Unauthorized Then
+                            Throw New AuthenticationException("Token Vencido")
+                        End If
+                    End Using
                 End If
                 Throw ex
             End Try

@@ -38,23 +38,24 @@ Namespace Datos.WebApi
                 End Using
             Catch ex As WebException
                 If ex.Response IsNot Nothing AndAlso TypeOf ex.Response Is HttpWebResponse Then
-                    Dim response As HttpWebResponse = DirectCast(ex.Response, HttpWebResponse)
-                    ' A 404 becomes an exception, so an empty route list reaches callers as an
-                    ' error.
-                    If response.StatusCode = HttpStatusCode.NotFound Then
-                        Throw New Exception("No se han encontrado registros.", ex)
-                    End If
-                    If response.StatusCode = HttpStatusCode.Unauthorized Then 'token vencido
-                        Throw New AuthenticationException("Token Vencido")
-                    End If
-                    ' The raw 400 body becomes the exception message; it is not parsed as
-                    ' ErrorResponse.
-                    If response.StatusCode = HttpStatusCode.BadRequest Then
-                        Using reader As New StreamReader(response.GetResponseStream())
-                            Dim str = reader.ReadToEnd()
-                            Throw New Exception(str)
-                        End Using
-                    End If
+                    Using response As HttpWebResponse = DirectCast(ex.Response, HttpWebResponse)
+                        ' A 404 becomes an exception, so an empty route list reaches callers as an
+                        ' error.
+                        If response.StatusCode = HttpStatusCode.NotFound Then
+                            Throw New Exception("No se han encontrado registros.", ex)
+                        End If
+                        If response.StatusCode = HttpStatusCode.Unauthorized Then 'token vencido
+                            Throw New AuthenticationException("Token Vencido")
+                        End If
+                        ' The raw 400 body becomes the exception message; it is not parsed as
+                        ' ErrorResponse.
+                        If response.StatusCode = HttpStatusCode.BadRequest Then
+                            Using reader As New StreamReader(response.GetResponseStream())
+                                Dim str = reader.ReadToEnd()
+                                Throw New Exception(str)
+                            End Using
+                        End If
+                    End Using
                 End If
                 Throw ex
             End Try

@@ -60,20 +60,21 @@ Namespace Datos.WebApi
                 End Using
             Catch ex As WebException
                 If ex.Response IsNot Nothing AndAlso TypeOf ex.Response Is HttpWebResponse Then
-                    Dim response As HttpWebResponse = DirectCast(ex.Response, HttpWebResponse)
-                    If response.StatusCode = HttpStatusCode.NotFound Then
-                        Throw New Exception("No se han encontrado registros.", ex)
-                    End If
-                    If response.StatusCode = HttpStatusCode.Unauthorized Then 'token vencido
-                        Throw New AuthenticationException("Token Vencido")
-                    End If
-                    If response.StatusCode = HttpStatusCode.BadRequest Then
-                        ' The 400 body is passed through verbatim as the exception message.
-                        Using reader As New StreamReader(response.GetResponseStream())
-                            Dim str = reader.ReadToEnd()
-                            Throw New Exception(str)
-                        End Using
-                    End If
+                    Using response As HttpWebResponse = DirectCast(ex.Response, HttpWebResponse)
+                        If response.StatusCode = HttpStatusCode.NotFound Then
+                            Throw New Exception("No se han encontrado registros.", ex)
+                        End If
+                        If response.StatusCode = HttpStatusCode.Unauthorized Then 'token vencido
+                            Throw New AuthenticationException("Token Vencido")
+                        End If
+                        If response.StatusCode = HttpStatusCode.BadRequest Then
+                            ' The 400 body is passed through verbatim as the exception message.
+                            Using reader As New StreamReader(response.GetResponseStream())
+                                Dim str = reader.ReadToEnd()
+                                Throw New Exception(str)
+                            End Using
+                        End If
+                    End Using
                 End If
                 Throw ex
             End Try

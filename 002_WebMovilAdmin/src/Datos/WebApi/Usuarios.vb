@@ -51,33 +51,34 @@ Namespace Datos.WebApi
                 Return result
             Catch ex As WebException
                 If ex.Response IsNot Nothing AndAlso TypeOf ex.Response Is HttpWebResponse Then
-                    Dim response As HttpWebResponse = DirectCast(ex.Response, HttpWebResponse)
-                    If response.StatusCode = HttpStatusCode.NotFound Then
-                        Throw New Exception("No se han encontrado registros.", ex)
-                    End If
-                    ' On login, a 401 means bad credentials, not an expired token.
-                    If response.StatusCode = HttpStatusCode.Unauthorized Then 'sin acceso
-                        Throw New AuthenticationException("Usuario o Contraseña inválida")
-                    End If
-                    If response.StatusCode = HttpStatusCode.BadRequest Then
-                        Using reader As New StreamReader(response.GetResponseStream())
-                            Dim str = reader.ReadToEnd()
-                            Dim exResult As ErrorResponseException = Nothing
+                    Using response As HttpWebResponse = DirectCast(ex.Response, HttpWebResponse)
+                        If response.StatusCode = HttpStatusCode.NotFound Then
+                            Throw New Exception("No se han encontrado registros.", ex)
+                        End If
+                        ' On login, a 401 means bad credentials, not an expired token.
+                        If response.StatusCode = HttpStatusCode.Unauthorized Then 'sin acceso
+                            Throw New AuthenticationException("Usuario o Contraseña inválida")
+                        End If
+                        If response.StatusCode = HttpStatusCode.BadRequest Then
+                            Using reader As New StreamReader(response.GetResponseStream())
+                                Dim str = reader.ReadToEnd()
+                                Dim exResult As ErrorResponseException = Nothing
 
-                            ' A malformed error body is ignored, and the original WebException is
-                            ' rethrown below.
-                            Try
-                                Dim serializerError As JavaScriptSerializer = New JavaScriptSerializer()
-                                Dim errorResponse As ErrorResponse = serializerError.Deserialize(Of ErrorResponse)(str)
-                                exResult = New ErrorResponseException(errorResponse, ex)
-                            Catch
-                            End Try
+                                ' A malformed error body is ignored, and the original WebException is
+                                ' rethrown below.
+                                Try
+                                    Dim serializerError As JavaScriptSerializer = New JavaScriptSerializer()
+                                    Dim errorResponse As ErrorResponse = serializerError.Deserialize(Of ErrorResponse)(str)
+                                    exResult = New ErrorResponseException(errorResponse, ex)
+                                Catch
+                                End Try
 
-                            If exResult IsNot Nothing Then
-                                Throw exResult
-                            End If
-                        End Using
-                    End If
+                                If exResult IsNot Nothing Then
+                                    Throw exResult
+                                End If
+                            End Using
+                        End If
+                    End Using
                 End If
 
                 Throw

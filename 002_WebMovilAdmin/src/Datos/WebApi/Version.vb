@@ -43,24 +43,25 @@ Namespace Datos.WebApi
             Catch ex As WebException
                 ' Failures with no response skip the mapping and propagate unchanged.
                 If Not ex.Response Is Nothing AndAlso TypeOf ex.Response Is HttpWebResponse Then
-                    Dim response As HttpWebResponse = DirectCast(ex.Response, HttpWebResponse)
-                    ' A 404 maps to the same generic "no records" message used by the list
-                    ' clients.
-                    If response.StatusCode = HttpStatusCode.NotFound Then
-                        Throw New Exception("No se han encontrado registros.", ex)
-                    End If
-                    If response.StatusCode = HttpStatusCode.Unauthorized Then
-                        Throw New AuthenticationException("Token Vencido")
-                    End If
-                    ' The 400 body becomes the exception message verbatim, without ErrorResponse
-                    ' parsing.
-                    If response.StatusCode = HttpStatusCode.BadRequest Then
+                    Using response As HttpWebResponse = DirectCast(ex.Response, HttpWebResponse)
+                        ' A 404 maps to the same generic "no records" message used by the list
+                        ' clients.
+                        If response.StatusCode = HttpStatusCode.NotFound Then
+                            Throw New Exception("No se han encontrado registros.", ex)
+                        End If
+                        If response.StatusCode = HttpStatusCode.Unauthorized Then
+                            Throw New AuthenticationException("Token Vencido")
+                        End If
+                        ' The 400 body becomes the exception message verbatim, without ErrorResponse
+                        ' parsing.
+                        If response.StatusCode = HttpStatusCode.BadRequest Then
 
-                        Using reader As New StreamReader(response.GetResponseStream())
-                            Dim str = reader.ReadToEnd()
-                            Throw New Exception(str)
-                        End Using
-                    End If
+                            Using reader As New StreamReader(response.GetResponseStream())
+                                Dim str = reader.ReadToEnd()
+                                Throw New Exception(str)
+                            End Using
+                        End If
+                    End Using
                 End If
 
                 Throw ex
