@@ -36,11 +36,11 @@ Namespace Datos.WebApi
             If fechaDesde IsNot Nothing Then
                 ' The format has no ":" or "/", so the value needs no escaping and uses no
                 ' culture-dependent separators. No time zone offset is sent.
-                sb.AppendFormat("&fechaDesde={0}", fechaDesde.Value.ToString("yyyy-MM-dd_HHmmss"))
+                sb.AppendFormat("&fechaDesde={0}", fechaDesde.Value.ToString(Constantes.DateTimeFormatForUrl))
             End If
             ' Each date bound can be omitted on its own.
             If fechaHasta IsNot Nothing Then
-                sb.AppendFormat("&fechaHasta={0}", fechaHasta.Value.ToString("yyyy-MM-dd_HHmmss"))
+                sb.AppendFormat("&fechaHasta={0}", fechaHasta.Value.ToString(Constantes.DateTimeFormatForUrl))
             End If
 
             Dim uri = New Uri(sb.ToString)
