@@ -87,57 +87,51 @@ Namespace Datos.WebApi
             End Using
             ' The reply is read synchronously, as the login does, and handed to callback as one
             ' string, so an error reply reaches the caller on its own thread.
-            Dim leerRespuesta As Func(Of Integer) = Function()
-                                         Try
-                                             Using response As HttpWebResponse = request.GetResponse()
-                                                 If callback IsNot Nothing Then
-                                                     Using readStream = response.GetResponseStream()
-                                                         Using reader = New StreamReader(readStream, encoding)
-                                                             Dim result = reader.ReadToEnd()
-                                                             callback(result)
-                                                         End Using
-                                                     End Using
-                                                 End If
-                                             End Using
-                                             ' The lambda returns a value only because it is
-                                             ' written as a Function; the 0 is discarded.
-                                             Return 0
-                                         Catch webex As WebException
-                                             If webex.Response IsNot Nothing AndAlso TypeOf webex.Response Is HttpWebResponse Then
-                                                 Using response As HttpWebResponse = DirectCast(webex.Response, HttpWebResponse)
-                                                     If response.StatusCode = HttpStatusCode.NotFound Then
-                                                         Throw New Exception("No se han encontrado pedidos en la Web.", webex)
-                                                     End If
-                                                     ' Unlike the GET clients, a 401 is not mapped here,
-                                                     ' so an expired token arrives as a plain
-                                                     ' WebException.
-                                                     If response.StatusCode = HttpStatusCode.BadRequest Then
-                                                         Using stream As Stream = response.GetResponseStream()
-                                                             Using reader As New StreamReader(stream, encoding)
-                                                                 Dim str = reader.ReadToEnd()
-                                                                 Dim exResult As Exception = Nothing
+            Try
+                Using response As HttpWebResponse = request.GetResponse()
+                    If callback IsNot Nothing Then
+                        Using readStream = response.GetResponseStream()
+                            Using reader = New StreamReader(readStream, encoding)
+                                Dim result = reader.ReadToEnd()
+                                callback(result)
+                            End Using
+                        End Using
+                    End If
+                End Using
+            Catch webex As WebException
+                If webex.Response IsNot Nothing AndAlso TypeOf webex.Response Is HttpWebResponse Then
+                    Using response As HttpWebResponse = DirectCast(webex.Response, HttpWebResponse)
+                        If response.StatusCode = HttpStatusCode.NotFound Then
+                            Throw New Exception("No se han encontrado pedidos en la Web.", webex)
+                        End If
+                        ' Unlike the GET clients, a 401 is not mapped here,
+                        ' so an expired token arrives as a plain
+                        ' WebException.
+                        If response.StatusCode = HttpStatusCode.BadRequest Then
+                            Using stream As Stream = response.GetResponseStream()
+                                Using reader As New StreamReader(stream, encoding)
+                                    Dim str = reader.ReadToEnd()
+                                    Dim exResult As Exception = Nothing
 
-                                                                 ' As in the GET clients, an unparseable 400 body
-                                                                 ' leaves exResult Nothing and the WebException is
-                                                                 ' rethrown.
-                                                                 Try
-                                                                     Dim serializer = New JavaScriptSerializer()
-                                                                     exResult = New ErrorResponseException(serializer.Deserialize(Of Entidades.Respuestas.ErrorResponse)(str), webex)
-                                                                 Catch
-                                                                 End Try
+                                    ' As in the GET clients, an unparseable 400 body
+                                    ' leaves exResult Nothing and the WebException is
+                                    ' rethrown.
+                                    Try
+                                        Dim serializer = New JavaScriptSerializer()
+                                        exResult = New ErrorResponseException(serializer.Deserialize(Of Entidades.Respuestas.ErrorResponse)(str), webex)
+                                    Catch
+                                    End Try
 
-                                                                 If exResult IsNot Nothing Then
-                                                                     Throw exResult
-                                                                 End If
-                                                             End Using
-                                                         End Using
-                                                     End If
-                                                 End Using
-                                             End If
-                                             Throw
-                                         End Try
-                                     End Function
-            leerRespuesta()
+                                    If exResult IsNot Nothing Then
+                                        Throw exResult
+                                    End If
+                                End Using
+                            End Using
+                        End If
+                    End Using
+                End If
+                Throw
+            End Try
         End Sub
     End Class
 
