@@ -16,14 +16,14 @@ Public Class EmpresaUserControl
 
     Protected Overrides Sub MostrarEntidad(entidad As IEntidad)
         If entidad IsNot Nothing Then
-            txtIdEmpresa.Value = CDec(entidad.AsEmpresa.IdEmpresa)
+            txtIdEmpresa.Value = entidad.AsEmpresa.IdEmpresa
             txtNombreEmpresa.Text = entidad.AsEmpresa.NombreEmpresa
             ' A company with no device allowance shows 0, and CargarEntidad reads the box back, so
             ' saving it stores 0 rather than no value.
             If entidad.AsEmpresa.CantidadDispositivos.HasValue Then
                 ' The Value setter throws when the number is above Maximum (1000 here), so larger
                 ' stored allowances cannot be shown.
-                txtCantidadDispositivos.Value = CDec(entidad.AsEmpresa.CantidadDispositivos.Value)
+                txtCantidadDispositivos.Value = entidad.AsEmpresa.CantidadDispositivos.Value
             Else
                 txtCantidadDispositivos.Value = 0
             End If

@@ -65,7 +65,6 @@ Namespace Controles
     End Sub
 
     Protected Overridable Sub OnAfterDataSourceSet(e As OnAfterDataSourceSetEventArgs)
-      Dim c As Integer = MyBase.RowCount
     End Sub
     Private Sub MostrarDatos()
       Try

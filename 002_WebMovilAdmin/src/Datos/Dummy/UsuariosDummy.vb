@@ -15,9 +15,7 @@ Namespace Datos.Dummy
       ' terms short-circuit.
       If usuario.Equals("ADMIN") And clave.Equals("A99") Or usuario.Equals("204") And clave.Equals("204") Then
 
-        Dim token As Guid
-        token = Nothing
-        token = Guid.NewGuid()
+        Dim token As Guid = Guid.NewGuid()
 
         ' "204" gives company id 204 and ADMIN gives 0. The token expires 10 seconds after it is
         ' issued.
