@@ -35,11 +35,11 @@ Public Class SeleccionarRutaUserControl
         ' al hacer click en Aceptar, se confirman los valores
         Dim Rutas As New List(Of Ruta)
         For Each fila As DataGridViewRow In dgvRutas.SelectedRows
-            Dim m As Ruta = dgvRutas.FilaSeleccionada(Of Ruta)(fila)
+            Dim ruta As Ruta = dgvRutas.FilaSeleccionada(Of Ruta)(fila)
             ' Rows that do not map to a Ruta are skipped, so the list can hold fewer routes than
             ' were selected.
-            If m IsNot Nothing Then
-                Rutas.Add(m)
+            If ruta IsNot Nothing Then
+                Rutas.Add(ruta)
             End If
         Next
 

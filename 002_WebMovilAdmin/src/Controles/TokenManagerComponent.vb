@@ -15,7 +15,7 @@ Public Class TokenManagerComponent
   ''' Muestra el formuario de Login para que el usuario confirme el token
   ''' </summary>
   ''' <param name="context">Formulario de contexto base</param>
-  ''' <remarks>Lanza el evento ChkTokenOK si es exitoso el reintento o se cancela</remarks>
+  ''' <remarks>Lanza el evento LoginConfirmed si es exitoso el reintento o se cancela</remarks>
   Sub CheckToken(context As System.Windows.Forms.Form)
 
     ' The given form is passed on unchanged to the singleton.
